@@ -69,7 +69,7 @@ Public Class BridgeFileConverterForm
 
         If (sExtension = "txt") Then ' ' text files seem to be EVERYWHERE. This check hopefully will identify deep finesse files
             myProgressBar.Minimum = 0
-            myProgressBar.Maximum = countfiles - 1
+            myProgressBar.Maximum = Math.Max(countfiles - 1, 0) ' a negative maximum throws when no file is found
             myProgressBar.Visible = True
             For counter = 0 To countfiles - 1
                 My.Application.DoEvents()
@@ -165,7 +165,7 @@ Public Class BridgeFileConverterForm
         KGBcodec.baron.fKGBSendTypesToConvert(sT) ' tell class what output filetypes to create
         filesinlist = myCheckedListbox.Items.Count ' get number of files to be converted
         myProgressBar.Minimum = 0
-        myProgressBar.Maximum = filesinlist - 1
+        myProgressBar.Maximum = Math.Max(filesinlist - 1, 0) ' a negative maximum throws on an empty list
         myProgressBar.Visible = True
         For counter = 0 To filesinlist - 1
             ' The conversion runs on the UI thread. DoEvents lets the Stop click set
@@ -295,9 +295,9 @@ Public Class BridgeFileConverterForm
                 myCheckedListbox.Items.Add(myOpenFileDialog.FileName, chkAll.Checked)
                 btnStart.Visible = True ' '             enable start if something found 
             End If
-            iLa = myOpenFileDialog.FileName.LastIndexOf("\") ' save preferred directory for the ini file
+            iLa = myOpenFileDialog.FileName.LastIndexOf(System.IO.Path.DirectorySeparatorChar) ' save preferred directory for the ini file
             ' Example: "C:\a\b.pbn" gives "C:\a".
-            sInfo = myOpenFileDialog.FileName.Substring(0, iLa) ' '      folder without the trailing backslash
+            sInfo = myOpenFileDialog.FileName.Substring(0, iLa) ' '      folder without the trailing separator
             System.IO.File.WriteAllText(sIniFileName, sInfo)
         End If
     End Sub
