@@ -27,11 +27,9 @@ Friend Class Session
         Form.sIniFileName = IO.Path.Combine(Folder, "PBNCSV.ini")
     End Sub
 
-    ''' <summary>Queues answers for the next boxes, e.g. Press("Cancel").</summary>
-    Sub Answer(ParamArray acts As Action(Of Form)())
-        For Each act In acts
-            Answers.Enqueue(act)
-        Next
+    ''' <summary>Queues the answer for the next box, e.g. Press("Cancel").</summary>
+    Sub Answer(act As Action(Of Form))
+        Answers.Enqueue(act)
     End Sub
 
     Shared Function Press(sButton As String) As Action(Of Form)
