@@ -180,7 +180,7 @@ Public Class BridgeFileConverterForm
             If bEmergencyStop Then Exit For
         Next
         If bEmergencyStop Then
-            MsgBox("You pressed emergency stop. Only " & counter.ToString & " files " &
+            MsgBox("You pressed emergency stop. Only " & (counter + 1).ToString & " files " &
                                         " of " & filesinlist.ToString & vbCrLf & "were converted.", vbOKOnly + vbInformation, "Manual stop")
         Else
             If bOK Then
