@@ -18,7 +18,7 @@ Public Class BridgeFileConverterForm
         Dim sFileType As String
         Dim sAllFiles() As String
         Dim aAllDirinSubfolder() As String
-        Dim counter As Short
+        Dim counter As Integer
         Dim countfiles As Integer           ' quite many files
         Dim countDirs As Integer            ' not necessarily many directories
 
