@@ -149,6 +149,7 @@ Public Class BridgeFileConverterForm
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
         Dim counter As Integer
         Dim filesinlist As Integer
+        Dim countconverted As Integer
         Dim sIn As String
         Dim sT As String
 
@@ -176,11 +177,12 @@ Public Class BridgeFileConverterForm
                 ' The item text is the full path as it was added to the list.
                 sIn = CStr(myCheckedListbox.Items(counter)) '  the checked files are converted
                 KGBcodec.baron.fKGBdealConvert(sIn)
+                countconverted = countconverted + 1
             End If
             If bEmergencyStop Then Exit For
         Next
         If bEmergencyStop Then
-            MsgBox("You pressed emergency stop. Only " & (counter + 1).ToString & " files " &
+            MsgBox("You pressed emergency stop. Only " & countconverted.ToString & " files " &
                                         " of " & filesinlist.ToString & vbCrLf & "were converted.", vbOKOnly + vbInformation, "Manual stop")
         Else
             If bOK Then
