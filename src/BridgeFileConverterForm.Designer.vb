@@ -38,7 +38,7 @@ Partial Class BridgeFileConverterForm
         Me.btnStop = New System.Windows.Forms.Button()
         Me.chkIncludeSubfolders = New System.Windows.Forms.CheckBox()
         Me.chkAll = New System.Windows.Forms.CheckBox()
-        Me.mytGroupBoxTo = New System.Windows.Forms.GroupBox()
+        Me.myGroupBoxTo = New System.Windows.Forms.GroupBox()
         Me.chkDuplimate = New System.Windows.Forms.CheckBox()
         Me.chkVueGraph = New System.Windows.Forms.CheckBox()
         Me.chkFinesse = New System.Windows.Forms.CheckBox()
@@ -54,7 +54,7 @@ Partial Class BridgeFileConverterForm
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.myGroupBoxFrom.SuspendLayout()
-        Me.mytGroupBoxTo.SuspendLayout()
+        Me.myGroupBoxTo.SuspendLayout()
         Me.SuspendLayout()
         '
         'btnMultiple
@@ -197,19 +197,19 @@ Partial Class BridgeFileConverterForm
         Me.chkAll.TabIndex = 8
         Me.chkAll.UseVisualStyleBackColor = True
         '
-        'mytGroupBoxTo
+        'myGroupBoxTo
         '
-        Me.mytGroupBoxTo.Controls.Add(Me.chkDuplimate)
-        Me.mytGroupBoxTo.Controls.Add(Me.chkVueGraph)
-        Me.mytGroupBoxTo.Controls.Add(Me.chkFinesse)
-        Me.mytGroupBoxTo.Controls.Add(Me.chkBaron)
-        Me.mytGroupBoxTo.Controls.Add(Me.chkPBN)
-        Me.mytGroupBoxTo.Location = New System.Drawing.Point(18, 174)
-        Me.mytGroupBoxTo.Name = "mytGroupBoxTo"
-        Me.mytGroupBoxTo.Size = New System.Drawing.Size(728, 48)
-        Me.mytGroupBoxTo.TabIndex = 5
-        Me.mytGroupBoxTo.TabStop = False
-        Me.mytGroupBoxTo.Text = "Select File Type To Be Converted To"
+        Me.myGroupBoxTo.Controls.Add(Me.chkDuplimate)
+        Me.myGroupBoxTo.Controls.Add(Me.chkVueGraph)
+        Me.myGroupBoxTo.Controls.Add(Me.chkFinesse)
+        Me.myGroupBoxTo.Controls.Add(Me.chkBaron)
+        Me.myGroupBoxTo.Controls.Add(Me.chkPBN)
+        Me.myGroupBoxTo.Location = New System.Drawing.Point(18, 174)
+        Me.myGroupBoxTo.Name = "myGroupBoxTo"
+        Me.myGroupBoxTo.Size = New System.Drawing.Size(728, 48)
+        Me.myGroupBoxTo.TabIndex = 5
+        Me.myGroupBoxTo.TabStop = False
+        Me.myGroupBoxTo.Text = "Select File Type To Be Converted To"
         '
         'chkDuplimate
         '
@@ -364,7 +364,7 @@ Partial Class BridgeFileConverterForm
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.mytGroupBoxTo)
+        Me.Controls.Add(Me.myGroupBoxTo)
         Me.Controls.Add(Me.chkAll)
         Me.Controls.Add(Me.chkIncludeSubfolders)
         Me.Controls.Add(Me.btnStop)
@@ -378,8 +378,8 @@ Partial Class BridgeFileConverterForm
         Me.Text = "FileConverter"
         Me.myGroupBoxFrom.ResumeLayout(False)
         Me.myGroupBoxFrom.PerformLayout()
-        Me.mytGroupBoxTo.ResumeLayout(False)
-        Me.mytGroupBoxTo.PerformLayout()
+        Me.myGroupBoxTo.ResumeLayout(False)
+        Me.myGroupBoxTo.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -400,7 +400,7 @@ Partial Class BridgeFileConverterForm
     Friend WithEvents btnStop As System.Windows.Forms.Button
     Friend WithEvents chkIncludeSubfolders As System.Windows.Forms.CheckBox
     Friend WithEvents chkAll As System.Windows.Forms.CheckBox
-    Friend WithEvents mytGroupBoxTo As System.Windows.Forms.GroupBox
+    Friend WithEvents myGroupBoxTo As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents chkDuplimate As System.Windows.Forms.CheckBox
     Friend WithEvents chkVueGraph As System.Windows.Forms.CheckBox
