@@ -226,7 +226,7 @@ Public Class BridgeFileConverterForm
     End Sub
 
     Private Function fCheckTextFile(sNa As String) As Boolean
-        Dim iLen As Integer
+        Dim iItem As Integer
         Dim counter As Integer
         Dim nfree As Integer
         Dim ifull As Integer
@@ -245,12 +245,12 @@ Public Class BridgeFileConverterForm
 
         counter = 0 '                                       init
         ' The bounds 0 To 3 must match the four markers filled in at form load.
-        For iLen = 0 To 3
-            Debug.WriteLineIf(False, " iTEM " & iLen.ToString & "  " & sDFitem(iLen))
+        For iItem = 0 To 3
+            Debug.WriteLineIf(False, " iTEM " & iItem.ToString & "  " & sDFitem(iItem))
             ' InStr returns 0 when a marker is absent and a 1-based position otherwise, so the sum
             ' stays 0 only if none of the four markers occurs. Any single marker marks the file as
             ' Deep Finesse.
-            counter = counter + InStr(1, sInFile, sDFitem(iLen)) '          is deep finesse item present?
+            counter = counter + InStr(1, sInFile, sDFitem(iItem)) '          is deep finesse item present?
         Next
         If counter = 0 Then
             fCheckTextFile = False
