@@ -198,7 +198,7 @@ Public Class BridgeFileConverterForm
 
     Private Sub BridgeFileConverterForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim s1, s2 As String
-        Dim s4 As Date
+        Dim dCompiled As Date
         Me.Text = "Bridge file converter. Frontend to KGBcodec.dll. © John Sample, Sampletown, 2017."
         bInhibit = True 'compiler warning 
         myProgressBar.Visible = False
@@ -209,8 +209,8 @@ Public Class BridgeFileConverterForm
         sDFitem(2) = vbCrLf & "OnLead:"
         sDFitem(3) = vbCrLf & "Lead"
         bShowOnce = True
-        s4 = FileDateTime(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe")
-        s1 = "Data input frontend was compiled " & s4.ToString("s", System.Globalization.CultureInfo.CreateSpecificCulture("en-US"))
+        dCompiled = FileDateTime(My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe")
+        s1 = "Data input frontend was compiled " & dCompiled.ToString("s", System.Globalization.CultureInfo.CreateSpecificCulture("en-US"))
         ' The "s" format ends in ":ss", so cutting three characters drops the seconds from the
         ' shown build time.
         s1 = s1.Substring(0, s1.Length - 3)

@@ -4,9 +4,9 @@ Public Class baron
     Private Shared sTypes As String = ""                ' output types chosen by the frontend
 
     Public Shared Function fMyVersion() As String
-        Dim s4 As Date
-        s4 = System.IO.File.GetLastWriteTime(GetType(baron).Assembly.Location)
-        fMyVersion = "KGBcodec stand-in, compiled " & s4.ToString("s", System.Globalization.CultureInfo.CreateSpecificCulture("en-US"))
+        Dim dCompiled As Date
+        dCompiled = System.IO.File.GetLastWriteTime(GetType(baron).Assembly.Location)
+        fMyVersion = "KGBcodec stand-in, compiled " & dCompiled.ToString("s", System.Globalization.CultureInfo.CreateSpecificCulture("en-US"))
     End Function
 
     Public Shared Function fKGBSendTypesToConvert(sT As String) As String
