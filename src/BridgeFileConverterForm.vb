@@ -273,7 +273,6 @@ Public Class BridgeFileConverterForm
         If (myOpenFileDialog.ShowDialog() = DialogResult.OK) Then ''    did user select file or not
             myCheckedListbox.Items.Clear() '                    initialize output
             iPos = InStrRev(myOpenFileDialog.FileName, ".")
-            iLa = myOpenFileDialog.FileName.Length
             ' InStrRev gives a 1-based position, used here as a 0-based index, so the substring
             ' starts just after the dot. Example: for "C:\a\b.pbn" the dot is at 7, and
             ' Substring(7, 3) is "pbn". Only three characters after the last dot are compared.
