@@ -156,7 +156,7 @@ Public Class BridgeFileConverterForm
         bEmergencyStop = False
         ' DoEvents inside the loop below lets button clicks through, so hiding Start keeps a
         ' second click from starting a nested conversion run.
-        btnStart.Visible = False ' '               hide button to avoid multiple clicks fr =om user
+        btnStart.Visible = False ' '               hide button to avoid multiple clicks from user
         sT = fSetOutputStrings() '                  checks that at least one file type was chosen
         ' An empty string means no output type was chosen and a message was already shown, so
         ' nothing is sent to the codec.
